@@ -1,0 +1,519 @@
+Partial Public Class Table
+    Inherits System.Windows.Forms.Form
+
+#Region " Variables "
+
+#End Region
+
+#Region "Subs"
+
+#Region "Bid Section"
+    '========================================================|>>>Bid Section<<<|======================================================='
+
+    Private Function GetPointsTrumps(ByVal Who As CardWhere, ByVal WhichSuit As Suits) As Short
+        ' Scores the cards at Who as if WhichSuit were trump. A trump scores 12 for the nine up to
+        ' 35 for the right bower, the same-colour jack scores 31, and an off-suit card scores 1 to
+        ' 10. A five-card hand tops out at 35+31+30+25+20 = 141, well within Short.
+        Dim PointsC As Short = 0
+        Dim PointsS As Short = 0
+        Dim PointsD As Short = 0
+        Dim PointsH As Short = 0
+        Dim TmpCardValue As Short
+
+        InitializeCards()
+
+        ' Setup to evaluate trump points for diamonds.
+        If WhichSuit = Suits.Diamonds Then
+            ' Evaluate the rank of the cards for points.
+            For Temp As Short = 1 To 24
+                ' Cards is read at indexes 1 through 24, and only cards whose Position equals Who
+                ' are scored.
+                If Cards(Temp).Position = Who Then
+                    If Cards(Temp).TheSuit = Suits.Diamonds Then
+                        If Cards(Temp).Rank = Ranks.Nine Then
+                            ' TWELVE POINTS  
+                            TmpCardValue = 12
+                            PointsD = PointsD + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Ten Then
+                            ' FIFTEEN Points
+                            TmpCardValue = 15
+                            PointsD = PointsD + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Queen Then
+                            ' TWENTY POINTS
+                            TmpCardValue = 20
+                            PointsD = PointsD + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.King Then
+                            ' TWENTY FIVE POINTS
+                            TmpCardValue = 25
+                            PointsD = PointsD + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Ace Then
+                            ' THIRTY POINTS
+                            TmpCardValue = 30
+                            PointsD = PointsD + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Jack Then
+                            ' THIRTY FIVE POINTS
+                            ' This card is the right bower
+                            TmpCardValue = 35
+                            PointsD = PointsD + TmpCardValue
+                        End If
+                    End If
+                End If
+            Next
+
+            ' Check other suits to include the Jacks possibility.
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    ' Not covers the whole comparison, since VB evaluates = before Not; this loop
+                    ' sees only non-diamond cards.
+                    If Not Cards(Temp).TheSuit = Suits.Diamonds Then
+                        If Cards(Temp).Rank = Ranks.Nine Then
+                            PointsD = PointsD + 1
+                        ElseIf Cards(Temp).Rank = Ranks.Ten Then
+                            PointsD = PointsD + 2
+                        ElseIf Cards(Temp).Rank = Ranks.Queen Then
+                            PointsD = PointsD + 4
+                        ElseIf Cards(Temp).Rank = Ranks.King Then
+                            PointsD = PointsD + 5
+                        ElseIf Cards(Temp).Rank = Ranks.Ace Then
+                            PointsD = PointsD + 10
+                        ElseIf Cards(Temp).Rank = Ranks.Jack And Not Cards(Temp).TheSuit = Suits.Hearts Then
+                            PointsD = PointsD + 3
+                        End If
+                    End If
+                End If
+            Next
+
+            ' Evaluate the suit of Jack of hearts (Diamonds are trump).
+            For Temp As Short = 1 To 24
+                ' This third pass adds only the left bower, which ranks just below the right bower
+                ' at 31 against 35.
+                If Cards(Temp).Position = Who Then
+                    ' Check if its not a trump.
+                    If Cards(Temp).TheSuit = Suits.Hearts Then
+                        If Cards(Temp).Rank = Ranks.Jack Then
+                            ' THIRTY ONE POINTS (Left Bower)
+                            TmpCardValue = 31
+                            PointsD = PointsD + TmpCardValue
+                        End If
+                    End If
+                End If
+            Next
+
+            ' Example with diamonds trump: jack of diamonds 35, jack of hearts 31, ace of clubs
+            ' 10, king of spades 5 and queen of clubs 4 give 85, exactly the pick-up threshold.
+            Return PointsD
+        End If
+
+        ' Setup to evaluate trump points for Hearts.
+        If WhichSuit = Suits.Hearts Then
+            ' Evaluate the rank of the cards for points.
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    If Cards(Temp).TheSuit = Suits.Hearts Then
+                        If Cards(Temp).Rank = Ranks.Nine Then
+                            ' TWELVE POINTS  
+                            TmpCardValue = 12
+                            PointsH = PointsH + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Ten Then
+                            ' FIFTEEN Points
+                            TmpCardValue = 15
+                            PointsH = PointsH + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Queen Then
+                            ' TWENTY POINTS
+                            TmpCardValue = 20
+                            PointsH = PointsH + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.King Then
+                            ' TWENTY FIVE POINTS
+                            TmpCardValue = 25
+                            PointsH = PointsH + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Ace Then
+                            ' THIRTY POINTS
+                            TmpCardValue = 30
+                            PointsH = PointsH + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Jack Then
+                            ' THIRTY FIVE POINTS
+                            ' This card is the right bower
+                            TmpCardValue = 35
+                            PointsH = PointsH + TmpCardValue
+                        End If
+                    End If
+                End If
+            Next
+
+            ' Check other suits to include the jacks possibility.
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    If Not Cards(Temp).TheSuit = Suits.Hearts Then
+                        If Cards(Temp).Rank = Ranks.Nine Then
+                            PointsH = PointsH + 1
+                        ElseIf Cards(Temp).Rank = Ranks.Ten Then
+                            PointsH = PointsH + 2
+                        ElseIf Cards(Temp).Rank = Ranks.Queen Then
+                            PointsH = PointsH + 4
+                        ElseIf Cards(Temp).Rank = Ranks.King Then
+                            PointsH = PointsH + 5
+                        ElseIf Cards(Temp).Rank = Ranks.Ace Then
+                            PointsH = PointsH + 10
+                        ElseIf Cards(Temp).Rank = Ranks.Jack And Not Cards(Temp).TheSuit = Suits.Diamonds Then
+                            PointsH = PointsH + 3
+                        End If
+                    End If
+                End If
+            Next
+
+            ' Evaluate the suit of Jack of diamonds (hearts are trump).
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    ' Check if its not a trump.
+                    If Cards(Temp).TheSuit = Suits.Diamonds Then
+                        If Cards(Temp).Rank = Ranks.Jack Then
+                            ' THIRTY ONE POINTS (Left Bower)
+                            TmpCardValue = 31
+                            PointsH = PointsH + TmpCardValue
+                        End If
+                    End If
+                End If
+            Next
+
+            Return PointsH
+        End If
+
+        ' Check to see if the trumps are CLUBS.
+        If WhichSuit = Suits.Clubs Then
+            ' Evaluate the rank of the cards for points.
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    If Cards(Temp).TheSuit = Suits.Clubs Then
+                        If Cards(Temp).Rank = Ranks.Nine Then
+                            ' TWELVE POINTS  
+                            TmpCardValue = 12
+                            PointsC = PointsC + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Ten Then
+                            ' FIFTEEN Points
+                            TmpCardValue = 15
+                            PointsC = PointsC + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Queen Then
+                            ' TWENTY POINTS
+                            TmpCardValue = 20
+                            PointsC = PointsC + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.King Then
+                            ' TWENTY FIVE POINTS
+                            TmpCardValue = 25
+                            PointsC = PointsC + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Ace Then
+                            ' THIRTY POINTS
+                            TmpCardValue = 30
+                            PointsC = PointsC + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Jack Then
+                            ' THIRTY FIVE POINTS
+                            ' This card is the right bower
+                            TmpCardValue = 35
+                            PointsC = PointsC + TmpCardValue
+                        End If
+                    End If
+                End If
+            Next
+
+            ' Check other suits to include the Jacks possibility.
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    If Not Cards(Temp).TheSuit = Suits.Clubs Then
+                        If Cards(Temp).Rank = Ranks.Nine Then
+                            PointsC = PointsC + 1
+                        ElseIf Cards(Temp).Rank = Ranks.Ten Then
+                            PointsC = PointsC + 2
+                        ElseIf Cards(Temp).Rank = Ranks.Queen Then
+                            PointsC = PointsC + 4
+                        ElseIf Cards(Temp).Rank = Ranks.King Then
+                            PointsC = PointsC + 5
+                        ElseIf Cards(Temp).Rank = Ranks.Ace Then
+                            PointsC = PointsC + 10
+                        ElseIf Cards(Temp).Rank = Ranks.Jack And Not Cards(Temp).TheSuit = Suits.Spades Then
+                            PointsC = PointsC + 3
+                        End If
+                    End If
+                End If
+            Next
+
+            ' Evaluate the suit of Jack of spades (clubs are trump).
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    ' Check if its not a trump.
+                    If Cards(Temp).TheSuit = Suits.Spades Then
+                        If Cards(Temp).Rank = Ranks.Jack Then
+                            ' THIRTY ONE POINTS (Left Bower)
+                            TmpCardValue = 31
+                            PointsC = PointsC + TmpCardValue
+                        End If
+                    End If
+                End If
+            Next
+
+            Return PointsC
+        End If
+
+        If WhichSuit = Suits.Spades Then
+            ' Evaluate the rank of the cards for points.
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    If Cards(Temp).TheSuit = Suits.Spades Then
+                        If Cards(Temp).Rank = Ranks.Nine Then
+                            ' TWELVE POINTS  
+                            TmpCardValue = 12
+                            PointsS = PointsS + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Ten Then
+                            ' FIFTEEN Points
+                            TmpCardValue = 15
+                            PointsS = PointsS + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Queen Then
+                            ' TWENTY POINTS
+                            TmpCardValue = 20
+                            PointsS = PointsS + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.King Then
+                            ' TWENTY FIVE POINTS
+                            TmpCardValue = 25
+                            PointsS = PointsS + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Ace Then
+                            ' THIRTY POINTS
+                            TmpCardValue = 30
+                            PointsS = PointsS + TmpCardValue
+                        ElseIf Cards(Temp).Rank = Ranks.Jack Then
+                            ' THIRTY FIVE POINTS
+                            ' This card is the right bower
+                            TmpCardValue = 35
+                            PointsS = PointsS + TmpCardValue
+                        End If
+                    End If
+                End If
+            Next
+
+            ' Check other suits to include the Jacks possibility.
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    If Not Cards(Temp).TheSuit = Suits.Spades Then
+                        If Cards(Temp).Rank = Ranks.Nine Then
+                            PointsS = PointsS + 1
+                        ElseIf Cards(Temp).Rank = Ranks.Ten Then
+                            PointsS = PointsS + 2
+                        ElseIf Cards(Temp).Rank = Ranks.Queen Then
+                            PointsS = PointsS + 4
+                        ElseIf Cards(Temp).Rank = Ranks.King Then
+                            PointsS = PointsS + 5
+                        ElseIf Cards(Temp).Rank = Ranks.Ace Then
+                            PointsS = PointsS + 10
+                        ElseIf Cards(Temp).Rank = Ranks.Jack And Not Cards(Temp).TheSuit = Suits.Clubs Then
+                            PointsS = PointsS + 3
+                        End If
+                    End If
+                End If
+            Next
+
+            ' Evaluate the suit of Jack of clubs (spades are trump).
+            For Temp As Short = 1 To 24
+                If Cards(Temp).Position = Who Then
+                    ' Check if its not a trump.
+                    If Cards(Temp).TheSuit = Suits.Clubs Then
+                        If Cards(Temp).Rank = Ranks.Jack Then
+                            ' THIRTY ONE POINTS (Left Bower)
+                            TmpCardValue = 31
+                            PointsS = PointsS + TmpCardValue
+                        End If
+                    End If
+                End If
+            Next
+
+            Return PointsS
+        End If
+        ' Any other WhichSuit, such as NoSuit, scores 0, below the pick-up threshold.
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Returns True when computer player Who says pick it up for ProposedTrump, judged by its
+    ''' GetPointsTrumps score for that suit.
+    ''' </summary>
+    Private Function ComputerPicup(ByVal Who As Players) As Boolean
+        Dim PointsC As Short         'Temp scoring for Clubs
+        Dim PointsS As Short         'Temp scoring for Spades
+        Dim PointsD As Short         'Temp scoring for Diamonds
+        Dim PointsH As Short         'Temp scoring for Hearts
+
+        InitializeCards()
+
+        ' Setup variable defaults.
+        ComputerPicup = False
+
+        ' Only West, North and East get a status message; any other value goes straight to
+        ' scoring.
+        Select Case Who
+            Case Players.West
+                UpdateStatus(My.Settings.WestName & " deciding whether to Pass or say   Pick it Up.", 1)
+                PauseIt()
+            Case Players.North
+                UpdateStatus(My.Settings.PartnerName & " is deciding whether to Pass or say Pick it Up.", 1)
+                PauseIt()
+            Case Players.East
+                UpdateStatus(My.Settings.EastName & " is deciding whether to Pass or say Pick it Up.", 1)
+                PauseIt()
+        End Select
+
+        ' The longer delay covers the decision; only the pass path at the end puts it back to
+        ' Speed.
+        DelayMS = My.Settings.Speed + 175
+
+        ' Initialize computer evaluation variable.
+        PointsC = 0
+        PointsS = 0
+        PointsD = 0
+        PointsH = 0
+
+        ' Calculate scores for all four suits.
+        PointsD = GetPointsTrumps(Who, Suits.Diamonds)
+        ' All four suits are scored, but only the one matching ProposedTrump decides the result.
+        PointsC = GetPointsTrumps(Who, Suits.Clubs)
+        PointsH = GetPointsTrumps(Who, Suits.Hearts)
+        PointsS = GetPointsTrumps(Who, Suits.Spades)
+
+        ' Pick it up when the proposed trump scores high enough.
+        If ProposedTrump = Suits.Diamonds And PointsD >= 85 Then Return True
+        If ProposedTrump = Suits.Hearts And PointsH >= 85 Then Return True
+        If ProposedTrump = Suits.Spades And PointsS >= 85 Then Return True
+        If ProposedTrump = Suits.Clubs And PointsC >= 85 Then Return True
+
+        ' The computer passes.
+        DelayMS = My.Settings.Speed
+        Return ComputerPicup
+    End Function
+
+    ''' <summary>
+    ''' Asks one player to pass or pick up the proposed trump. True means Trumps has been set and
+    ''' ActionSwappingCards has run.
+    ''' </summary>
+    Private Function GetBidWho(ByVal Who As Players) As Boolean
+        ' For computer players ComputerPicup overwrites this delay.
+        DelayMS = My.Settings.Speed + 200
+
+        ' Setup defaults.
+        GetBidWho = False
+
+        ' Setup based upon who is being asked.
+        Select Case Who
+            Case Players.South
+                ' The human is asked.
+                LblPInstruct.Text = My.Settings.PlayersName & " please click on Pass or Pick Up above."
+                BtnPassS.Visible = True
+                BtnPickItUpS.Visible = True
+                PlayerHasBid = False
+                ' DoEvents lets the form handle the Pass and Pick Up clicks while this loop waits.
+                ' It exits only once PlayerHasBid becomes True, and any other queued form events
+                ' also run inside it.
+                Do
+                    System.Windows.Forms.Application.DoEvents()
+                Loop While Not PlayerHasBid
+                ' Reset so the next bid waits for a new click instead of reusing this one.
+                PlayerHasBid = False
+
+                ' A False result from PlayerPickUp(1) counts as a pass.
+                If Not PlayerPickUp(1) Then
+                    PauseIt()
+                    Beep()
+                    Return False
+                End If
+
+                ' Player said PICK IT UP.
+                Trumps = ProposedTrump
+                ' Trumps must take the value before ProposedTrump is cleared to NoSuit; reversing
+                ' these two lines would leave Trumps as NoSuit.
+                ProposedTrump = Suits.NoSuit
+                ' Trumps is passed here because ProposedTrump is now NoSuit.
+                PlacePlayersTrumps(Players.South, Trumps)
+                PauseIt()
+                Beep()
+                ActionSwappingCards()
+                Return True
+
+            Case Players.West
+                ' The computer is asked.
+                If Not ComputerPicup(Players.West) Then
+                    ' Computer said PASS or does not pick it up.
+                    lblWname.Text = My.Settings.WestName & " Pass"
+                    UpdateStatus(My.Settings.WestName & " Passed.", 1)
+                    PauseIt()
+                    Beep()
+                    Return False
+                End If
+
+                ' The computer said PICK IT UP.
+                lblWname.Text = My.Settings.WestName & " Pick it Up."
+                ' Setup the trumps
+                Trumps = ProposedTrump
+                ' Unlike the South branch, ProposedTrump keeps its value after a computer pick-up.
+                PlacePlayersTrumps(Players.West, ProposedTrump)
+                UpdateStatus(My.Settings.WestName & " said 'Pick it Up'. Dealer takes and drops card.", 1)
+                PauseIt()
+                Beep()
+                ActionSwappingCards()
+                ' West and East both set Maker(2) and North sets Maker(1); a South pick-up sets no
+                ' Maker entry here.
+                Maker(2) = True
+                Return True
+
+            Case Players.North
+                ' The computer is asked.
+                If Not ComputerPicup(Players.North) Then
+                    ' Computer said PASS or does not pick it up.
+                    LblName.Text = My.Settings.PartnerName & " Pass"
+                    UpdateStatus(My.Settings.PartnerName & " Passed.", 1)
+                    PauseIt()
+                    Beep()
+                    Return False
+                End If
+
+                ' The computer said PICK IT UP.
+                LblName.Text = My.Settings.PartnerName & " Pick Up."
+                ' Setup the trumps
+                Trumps = ProposedTrump
+                PlacePlayersTrumps(Players.North, ProposedTrump)
+                UpdateStatus(My.Settings.PartnerName & " said 'Pick it Up'. Dealer takes and drops card.", 1)
+                PauseIt()
+                Beep()
+                ActionSwappingCards()
+                Maker(1) = True
+                Return True
+
+            Case Players.East
+                ' The computer is asked.
+                If Not ComputerPicup(Players.East) Then
+                    ' Computer said PASS or does not pick it up.
+                    LblEName.Text = My.Settings.EastName & " Pass"
+                    UpdateStatus(My.Settings.EastName & " Passed.", 1)
+                    PauseIt()
+                    Beep()
+                    Return False
+                End If
+
+                ' The computer said PICK IT UP.
+                LblEName.Text = My.Settings.EastName & " Pick it Up."
+                ' Setup the trumps
+                Trumps = ProposedTrump
+                PlacePlayersTrumps(Players.East, ProposedTrump)
+                UpdateStatus(My.Settings.EastName & " said 'Pick it Up'. Dealer takes and drops card.", 1)
+                PauseIt()
+                Beep()
+                ActionSwappingCards()
+                Maker(2) = True
+                Return True
+
+            Case Else
+                ' Any other Players value restores the base delay and counts as a pass.
+                DelayMS = My.Settings.Speed
+                Return GetBidWho
+        End Select
+    End Function
+
+    '==============================================|>>>End of Bid Section<<<|====================================================='
+#End Region
+
+#End Region
+
+End Class
