@@ -2,10 +2,93 @@ Partial Public Class Table
     Inherits System.Windows.Forms.Form
 
 #Region " Variables "
+    ' The 24 cards are indexed 1 to 24: Cards holds their facts, TheCards their picture boxes.
+    Private Cards(24) As PlayingCard
+    Private TheCards(24) As PictureBox
+    Private Card As PictureBox
+    ' Indices of the cards in the current trick; 0 means no card.
+    Private StartCard, SecondCard, ThirdCard, FourthCard, HighestCardPlayedSoFar, UpCard As Integer
+    Private StartSuit, SecondSuit, ThirdSuit, FourthSuit, Trumps, ProposedTrump As Suits
+    Private Dealer, PlayerLeading, PlayingSecond, PlayingThird, PlayingFourth, PlayerHighestCardPlayed As Players
+    ' Maker and GameScores: 1 is South and North, 2 is West and East. PlayerPickUp(1) is South.
+    Private Maker(2), PlayerPickUp(4) As Boolean
+    Private GameScores(2), Tricks(4), TeamTricks(2), HandNumber, DelayMS As Integer
+    Private ActionCompleted, PlayerHasPlayed, PlayerHasBid, PlayersTurn, GameStarted, GettingDealer, PlayerToExchange As Boolean
+
 
 #End Region
 
 #Region "Subs"
+
+    ''' <summary>
+    ''' Sets the fixed facts of the 24 cards: 1 to 6 Diamonds, 7 to 12 Clubs, 13 to 18 Hearts, 19 to 24
+    ''' Spades, each nine to ace. With a trump suit the jack of trumps is the right bower and the
+    ''' other jack of its colour the left bower, which counts as a trump. Position and CardPlayed
+    ''' are left as they are.
+    ''' </summary>
+    Private Sub InitializeCards()
+        Dim SuitNames() As String = {"", "Diamonds", "Clubs", "Hearts", "Spades"}
+        Dim RankNames() As String = {"Nine", "Ten", "Jack", "Queen", "King", "Ace"}
+        Dim RankLetters() As String = {"9", "10", "J", "Q", "K", "A"}
+        For i As Integer = 1 To 24
+            Dim S As Suits = CType((i - 1) \ 6 + 1, Suits)
+            Dim R As Ranks = CType((i - 1) Mod 6, Ranks)
+            Cards(i).TheSuit = S
+            Cards(i).Rank = R
+            Cards(i).Value = CType(R, CardValues)
+            Cards(i).DisplayName = RankNames(R) & " of " & SuitNames(S)
+            If Cards(i).CardImage Is Nothing Then
+                Cards(i).CardImage = CType(My.Resources.ResourceManager.GetObject(SuitNames(S).Substring(0, 1) & RankLetters(R)), Image)
+            End If
+            If Trumps <> Suits.NoSuit And R = Ranks.Jack Then
+                If S = Trumps Then
+                    Cards(i).Value = CardValues.RightBower
+                ElseIf S = CType(((Trumps + 1) Mod 4) + 1, Suits) Then
+                    ' Diamonds and Hearts, Clubs and Spades are the same colour.
+                    Cards(i).Value = CardValues.LeftBower
+                    Cards(i).TheSuit = Trumps
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Waits DelayMS milliseconds while the table keeps painting and taking clicks.
+    ''' </summary>
+    Private Sub PauseIt()
+        Dim Waited As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+        Do While Waited.ElapsedMilliseconds < DelayMS
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop
+    End Sub
+
+    ' The sounds play only with the sound on, and in the background so that play goes on.
+    Private Sub PlaySound(ByVal Sound As Byte())
+        If My.Settings.SoundOn Then
+            My.Computer.Audio.Play(New IO.MemoryStream(Sound), AudioPlayMode.Background)
+        End If
+    End Sub
+
+    Private Sub PlayCardSound()
+        PlaySound(My.Resources.CardSound)
+    End Sub
+
+    Private Sub CardSndSlow()
+        PlaySound(My.Resources.CardSlow)
+    End Sub
+
+    Private Sub PlayShuffle()
+        PlaySound(My.Resources.Shuffle)
+    End Sub
+
+    Private Sub UhOh()
+        PlaySound(My.Resources.UhOh)
+    End Sub
+
+    Private Sub Applause()
+        PlaySound(My.Resources.Applause)
+    End Sub
 
 #Region "Bid Section"
     '========================================================|>>>Bid Section<<<|======================================================='
