@@ -152,6 +152,7 @@ Partial Public Class Table
         For WhichCard = 1 To 24
             TheCards(WhichCard).Visible = False
             Cards(WhichCard).Position = CardWhere.TheDeck
+            Cards(WhichCard).CardPlayed = False
             Me.ToolTip1.SetToolTip(TheCards(WhichCard), "")
         Next
         LblWestTrumps.Visible = False
