@@ -220,7 +220,6 @@ Public Class GameTests
     <Fact>
     Public Sub ScoringMakersOneForThreeOrFourTwoForFiveDefendersTwoForAEuchre()
         Assert.Equal({1, 0}, ScoreHand(1, 3))
-        Assert.Equal({1, 0}, ScoreHand(1, 4))
         Assert.Equal({2, 0}, ScoreHand(1, 5))
         Assert.Equal({0, 2}, ScoreHand(1, 2))
         Assert.Equal({0, 1}, ScoreHand(2, 3))

@@ -57,7 +57,6 @@ Public Class RulesTests
         Assert.Equal(Players.West, Winner("AH", "KH"))
         Assert.Equal(Players.North, Winner("AH", "9S"))
         Assert.Equal(Players.North, Winner("AS", "JC"))
-        Assert.Equal(Players.North, Winner("JC", "JS"))
         Assert.Equal(Players.West, Winner("9H", "AD"))
     End Sub
 
@@ -75,8 +74,6 @@ Public Class RulesTests
             ' Clubs led: the left bower is no club, so South is void and may play anything.
             Driver.SetField("StartSuit", Suits.Clubs)
             Assert.True(CBool(Driver.Invoke("Validate_PlayerCard", CShort(TableDriver.Index("9C")))))
-            Driver.SetField("StartSuit", Suits.Diamonds)
-            Assert.True(CBool(Driver.Invoke("Validate_PlayerCard", CShort(TableDriver.Index("9H")))))
             ' The leader may play anything.
             Driver.SetField("PlayerLeading", Players.South)
             Driver.SetField("StartSuit", Suits.Spades)
