@@ -723,7 +723,6 @@ Partial Class Table
         'BtnMakeBid
         '
         Me.BtnMakeBid.BackColor = System.Drawing.Color.Gold
-        Me.BtnMakeBid.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.BtnMakeBid.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnMakeBid.Location = New System.Drawing.Point(73, 132)
         Me.BtnMakeBid.Name = "BtnMakeBid"

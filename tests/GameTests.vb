@@ -127,6 +127,32 @@ Public Class GameTests
     End Sub
 
     <Fact>
+    Public Sub SecondRoundBidAtTheTableShownAsTheStartScreenDoesKeepsItOpen()
+        Using Driver As New TableDriver(Modal:=True)
+            Driver.Bids.Enqueue(Driver.Table.RBSpades)
+            Driver.Answer = Function(Text) DialogResult.No
+            Dim OpenAfterBid As Boolean
+            Dim Asked As New List(Of String)
+            ' The start screen shows the table modally; the bid runs once it is shown.
+            AddHandler Driver.Table.Shown, Sub()
+                                               Driver.ClearHands()
+                                               WeakOpponents(Driver)
+                                               Driver.SetField("ProposedTrump", Suits.Hearts)
+                                               Driver.SetField("PlayerLeading", Players.East)
+                                               Driver.Run("GetSuitWantedTrumps")
+                                               OpenAfterBid = Driver.Table.Visible
+                                               Asked.AddRange(Driver.Messages)
+                                               Driver.Table.Hide()
+                                           End Sub
+            Driver.Table.ShowDialog()
+
+            Assert.Empty(Asked)
+            Assert.True(OpenAfterBid)
+            Assert.Equal(Suits.Spades, CType(Driver.GetField("Trumps"), Suits))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SecondRoundComputerNamesASuitOf80Points()
         Using Driver As New TableDriver()
             Driver.ClearHands()

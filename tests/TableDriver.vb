@@ -29,12 +29,13 @@ Friend NotInheritable Class TableDriver
     ' A step that waits on South for longer than this is stopped, so that no test hangs.
     Private ReadOnly Started As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
 
-    Friend Sub New()
+    ' With Modal the test shows the table itself, with ShowDialog as the start screen does.
+    Friend Sub New(Optional ByVal Modal As Boolean = False)
         Global.EuchreII.My.MySettings.Default.Speed = 0
         Global.EuchreII.My.MySettings.Default.AnimOn = False
         Global.EuchreII.My.MySettings.Default.SoundOn = False
         Table = New Table()
-        Table.Show()
+        If Not Modal Then Table.Show()
         Ticker.Start()
         BoxTicker.Start()
     End Sub
