@@ -370,7 +370,7 @@ Partial Public Class Table
                 DealTheCards()
             Case DialogResult.No
                 ' End follows so that nothing runs after the exit request.
-                Application.Exit()
+                Me.Close()
                 End
         End Select
     End Sub
@@ -386,7 +386,7 @@ Partial Public Class Table
                 GameStarted = False
                 DealTheCards()
             Case DialogResult.No
-                Application.Exit()
+                Me.Close()
                 End
         End Select
     End Sub
@@ -451,7 +451,7 @@ Partial Public Class Table
                     DealTheCards()
                     Exit Sub
                 Case DialogResult.No
-                    Application.Exit()
+                    Me.Close()
                     End
             End Select
 

@@ -61,7 +61,7 @@ Partial Public Class Table
     ''' </summary>
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
-        Application.Exit()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -85,7 +85,6 @@ Partial Public Class Table
         Select Case answer
 
             Case DialogResult.Yes
-                Application.Exit()
                 End
             Case DialogResult.No
                 e.Cancel = True
