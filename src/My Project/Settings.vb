@@ -4,7 +4,7 @@ Namespace My
 
         'Mono writes an empty value for each setting still at its default, so every
         'setting is given its own value before a save; then all are written in full.
-        Private Sub MySettings_SettingsSaving(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+        Private Sub MySettings_SettingsSaving(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
             For Each setting As System.Configuration.SettingsProperty In Me.Properties
                 Me(setting.Name) = Me(setting.Name)
             Next
