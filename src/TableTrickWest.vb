@@ -216,10 +216,10 @@ Partial Public Class Table
     End Function
 
     ''' <summary>
-    ''' True only when the right bower has already been played and Who holds the left bower, which
-    ''' is then the highest trump left.
+    ''' Index of the left bower Who holds, only when the right bower has already been played and
+    ''' the left bower is then the highest trump left; 0 otherwise.
     ''' </summary>
-    Private Function CheckCanPlayLeftBower(ByVal Who As Players) As Boolean
+    Private Function CheckCanPlayLeftBower(ByVal Who As Players) As Short
 
         InitializeCards()
 
@@ -237,13 +237,13 @@ Partial Public Class Table
             For X As Int16 = 1 To 24
                 If Cards(X).Position = Who Then
                     If Cards(X).Value = CardValues.LeftBower Then
-                        Return True
+                        Return X
                     End If
                 End If
             Next
         End If
 
-        Return False
+        Return 0
 
     End Function
 

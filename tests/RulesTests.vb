@@ -82,6 +82,20 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub LeaderLeadsTheLeftBowerOnlyOnceTheRightBowerIsPlayed()
+        For Each RightBowerPlayed As Boolean In {True, False}
+            Using Driver As New TableDriver()
+                Dim Cards As PlayingCard() = Trumped(Driver, Suits.Spades)
+                Driver.ClearHands()
+                Cards(TableDriver.Index("JS")).CardPlayed = RightBowerPlayed
+                Driver.Hold(CardWhere.HandW, "JC", "9H", "10H", "9D", "10D")
+                Driver.Invoke("PlayFirstCard", Players.West)
+                Assert.Equal(RightBowerPlayed, Cards(TableDriver.Index("JC")).CardPlayed)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ComputerPicksUpAt85PointsForTheProposedSuitOnly()
         Using Driver As New TableDriver()
             Driver.ClearHands()
