@@ -659,9 +659,9 @@ Partial Public Class Table
                 End If
             End If
         Next
-        ' With no trump suit, jacks rank between ten and queen. When a trump suit exists they are
-        ' kept until after the ace (the pass at the end).
-        If Trumps = Suits.NoSuit Then
+        ' Outside the trump suit, jacks rank between ten and queen. The jacks of the trump suit
+        ' (the bowers) are kept until after the ace (the pass at the end).
+        If Trumps = Suits.NoSuit Or Not WhichSuit = Trumps Then
             For X As Int16 = 1 To 24
                 If Cards(X).Position = WhichBot Then
                     If Cards(X).Rank = Ranks.Jack Then

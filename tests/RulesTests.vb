@@ -96,6 +96,23 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub FollowerThatCannotBeatTheLeadPlaysItsPlainJackBeforeItsQueen()
+        Using Driver As New TableDriver()
+            Dim Cards As PlayingCard() = Trumped(Driver, Suits.Spades)
+            Driver.ClearHands()
+            Driver.Hold(CardWhere.HandN, "QH", "JH", "9C", "9D", "10D")
+            Driver.SetField("PlayerLeading", Players.West)
+            Driver.SetField("PlayingSecond", Players.North)
+            Driver.SetField("StartCard", TableDriver.Index("AH"))
+            Driver.SetField("StartSuit", Suits.Hearts)
+            Driver.Invoke("PlayTheCard", Players.West, CShort(TableDriver.Index("AH")), CByte(1))
+            Driver.Invoke("PlaySecondCard", Players.North)
+            Assert.True(Cards(TableDriver.Index("JH")).CardPlayed)
+            Assert.False(Cards(TableDriver.Index("QH")).CardPlayed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ComputerPicksUpAt85PointsForTheProposedSuitOnly()
         Using Driver As New TableDriver()
             Driver.ClearHands()
