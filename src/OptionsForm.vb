@@ -44,8 +44,6 @@ Public Class OptionsForm
 
         My.Settings.Save()
 
-        My.Settings.Upgrade()
-
         Me.Close()           'Close the window
 
 
