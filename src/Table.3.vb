@@ -97,7 +97,8 @@ Partial Public Class Table
 
     ''' <summary>
     ''' Shows a card face up at the spot for the given seat during the dealer draw. DelayMS is
-    ''' dropped to 5 for the move and then set back to the user's speed setting.
+    ''' dropped to 5 for the move; SelectDealer sets it back to the user's speed setting once a
+    ''' dealer is chosen.
     ''' </summary>
     Private Sub MoveCardDeal(ByVal Who As Players, ByVal WhichCard As Short)
 
@@ -133,7 +134,6 @@ Partial Public Class Table
                 PlayCardSound()
 
         End Select
-        DelayMS = My.Settings.Speed
     End Sub
 
     ''' <summary>
@@ -177,7 +177,7 @@ Partial Public Class Table
         FourthCard = 0
 
         LblPTricks.Text = "Tricks:"
-        LblETricks.Text = "Tricks."
+        LblETricks.Text = "Tricks:"
         LblWTricks.Text = "Tricks:"
         LblNTricks.Text = "Tricks:"
         LblLeadDealE.Visible = False

@@ -61,7 +61,6 @@ Partial Public Class Table
     ''' </summary>
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
-        Me.Close()
     End Sub
 
     ''' <summary>
@@ -70,9 +69,10 @@ Partial Public Class Table
     ''' </summary>
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim gr As Graphics = e.Graphics
-        Dim lgBrush As New LinearGradientBrush( _
+        Using lgBrush As New LinearGradientBrush( _
             New Point(0, 0), New Point(Me.Width, 23), Color.DarkGreen, Color.MediumSpringGreen)
-        gr.FillRectangle(lgBrush, Me.ClientRectangle)
+            gr.FillRectangle(lgBrush, Me.ClientRectangle)
+        End Using
     End Sub
 
     ''' <summary>
