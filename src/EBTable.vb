@@ -2,6 +2,7 @@ Public Class EBTable
 
     Private Sub EBNewGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EBNewGame.Click
         Using EBNewGame As New Table
+            ' The default Table instance is the one shown: OptionsForm writes the players' names onto it.
             Me.Hide()
             Table.ShowDialog()
             Table.BringToFront()
