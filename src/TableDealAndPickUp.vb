@@ -143,14 +143,14 @@ Partial Public Class Table
         ProposedTrump = Cards(ACard).TheSuit
         UpCard = ACard
         'show the rest of the deck face down
-        Dim WXL As Short = 640
-        For toap As Short = 1 To 24
-            If Cards(toap).Position = CardWhere.TheDeck And toap <> ACard Then
-                TheCards(toap).Image = My.Resources.CardBack
-                TheCards(toap).Location = New Point(WXL, 450)
-                TheCards(toap).Visible = True
-                TheCards(toap).BringToFront()
-                WXL = WXL + 15
+        Dim DeckX As Short = 640
+        For DeckCard As Short = 1 To 24
+            If Cards(DeckCard).Position = CardWhere.TheDeck And DeckCard <> ACard Then
+                TheCards(DeckCard).Image = My.Resources.CardBack
+                TheCards(DeckCard).Location = New Point(DeckX, 450)
+                TheCards(DeckCard).Visible = True
+                TheCards(DeckCard).BringToFront()
+                DeckX = DeckX + 15
             End If
         Next
         'display ProposedTrump        

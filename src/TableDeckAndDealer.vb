@@ -190,12 +190,12 @@ Partial Public Class Table
         LblSname.Text = My.Settings.PlayersName
         TheirTricks.Text = "Their Tricks:"
         YourTricks.Text = "Your Tricks:"
-        Dim Findex As Integer
+        Dim Seat As Integer
 
         ' Tricks is indexed 1 to 4, one slot per seat.
-        For Findex = 1 To 4
+        For Seat = 1 To 4
 
-            Tricks(Findex) = 0
+            Tricks(Seat) = 0
 
         Next
 

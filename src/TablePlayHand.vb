@@ -9,7 +9,7 @@ Partial Public Class Table
         LblSname.Text = My.Settings.PlayersName
         ' A hand is always five tricks. Play runs South, West, North, East, wrapping round from
         ' whoever PlayerLeading names.
-        For T8 As Short = 1 To 5
+        For TrickNumber As Short = 1 To 5
             ' Only these four leaders are handled. Any other PlayerLeading value plays no cards
             ' for that trick.
             If PlayerLeading = Players.South Then
@@ -129,8 +129,8 @@ Partial Public Class Table
                 ActionCompleted = False
             End If
             ' Game scores are shown only after the fifth trick has been scored.
-            If T8 = 5 Then GetGameScoresShowTricks()
-        Next T8
+            If TrickNumber = 5 Then GetGameScoresShowTricks()
+        Next TrickNumber
     End Sub
 
 End Class

@@ -7,25 +7,25 @@ Partial Public Class Table
     ''' with no Case below only has its points computed and does nothing else.
     ''' </summary>
     Private Sub GetBidSuitsTrumps(ByVal Who As Players)
-        Dim WestDPoints As Short
-        Dim WestCPoints As Short
-        Dim WestHPoints As Short
-        Dim WestSPoints As Short
+        Dim PointsD As Short
+        Dim PointsC As Short
+        Dim PointsH As Short
+        Dim PointsS As Short
 
         ' For example, a Speed setting of 100 gives 150.
         DelayMS = My.Settings.Speed + 50
 
         Trumps = Suits.NoSuit
-        WestDPoints = 0
-        WestCPoints = 0
-        WestHPoints = 0
-        WestSPoints = 0
+        PointsD = 0
+        PointsC = 0
+        PointsH = 0
+        PointsS = 0
 
-        ' Despite the West prefix, these four totals belong to whichever seat Who names.
-        WestDPoints = GetPointsTrumps(Who, Suits.Diamonds)
-        WestCPoints = GetPointsTrumps(Who, Suits.Clubs)
-        WestHPoints = GetPointsTrumps(Who, Suits.Hearts)
-        WestSPoints = GetPointsTrumps(Who, Suits.Spades)
+        ' These four totals belong to whichever seat Who names.
+        PointsD = GetPointsTrumps(Who, Suits.Diamonds)
+        PointsC = GetPointsTrumps(Who, Suits.Clubs)
+        PointsH = GetPointsTrumps(Who, Suits.Hearts)
+        PointsS = GetPointsTrumps(Who, Suits.Spades)
 
         Select Case Who
 
@@ -35,7 +35,7 @@ Partial Public Class Table
                 ' Diamonds 90 and Hearts 90 neither branch fires. If the turned-down suit scores
                 ' highest, the seat also passes, even with a second suit of 80 or more (Hearts
                 ' proposed at 120, Diamonds 85: Diamonds is not above Hearts).
-                If ProposedTrump <> Suits.Diamonds AndAlso (WestDPoints > WestHPoints And WestDPoints > WestSPoints And WestDPoints > WestCPoints) AndAlso WestDPoints >= 80 Then
+                If ProposedTrump <> Suits.Diamonds AndAlso (PointsD > PointsH And PointsD > PointsS And PointsD > PointsC) AndAlso PointsD >= 80 Then
                     UpdateStatus(My.Settings.WestName & " made Diamonds Trumps.", 1)
                     LblWestTrumps.Image = My.Resources.DiamondsBig
                     LblWestTrumps.Visible = True
@@ -54,7 +54,7 @@ Partial Public Class Table
                     Maker(2) = True
                     ModVarsSetUp.Beep()
                     PauseIt()
-                ElseIf ProposedTrump <> Suits.Clubs AndAlso (WestCPoints > WestHPoints And WestCPoints > WestSPoints And WestCPoints > WestDPoints) AndAlso WestCPoints >= 80 Then
+                ElseIf ProposedTrump <> Suits.Clubs AndAlso (PointsC > PointsH And PointsC > PointsS And PointsC > PointsD) AndAlso PointsC >= 80 Then
                     UpdateStatus(My.Settings.WestName & " made Clubs Trumps.", 1)
                     LblWestTrumps.Image = My.Resources.ClubsBig
                     LblWestTrumps.Visible = True
@@ -67,7 +67,7 @@ Partial Public Class Table
                     Maker(2) = True
                     ModVarsSetUp.Beep()
                     PauseIt()
-                ElseIf ProposedTrump <> Suits.Hearts AndAlso (WestHPoints > WestSPoints And WestHPoints > WestCPoints And WestHPoints > WestDPoints) AndAlso WestHPoints >= 80 Then
+                ElseIf ProposedTrump <> Suits.Hearts AndAlso (PointsH > PointsS And PointsH > PointsC And PointsH > PointsD) AndAlso PointsH >= 80 Then
                     UpdateStatus(My.Settings.WestName & " made Hearts Trumps.", 1)
                     LblWestTrumps.Image = My.Resources.HeartsBig
                     LblWestTrumps.Visible = True
@@ -80,7 +80,7 @@ Partial Public Class Table
                     Maker(2) = True
                     ModVarsSetUp.Beep()
                     PauseIt()
-                ElseIf ProposedTrump <> Suits.Spades AndAlso (WestSPoints > WestHPoints And WestSPoints > WestCPoints And WestSPoints > WestDPoints) AndAlso WestSPoints >= 80 Then
+                ElseIf ProposedTrump <> Suits.Spades AndAlso (PointsS > PointsH And PointsS > PointsC And PointsS > PointsD) AndAlso PointsS >= 80 Then
                     UpdateStatus(My.Settings.WestName & " made Spades Trumps.", 1)
                     LblWestTrumps.Image = My.Resources.SpadesBig
                     LblWestTrumps.Visible = True
@@ -103,7 +103,7 @@ Partial Public Class Table
                 End If
 
             Case Players.North
-                If ProposedTrump <> Suits.Diamonds AndAlso (WestDPoints > WestHPoints And WestDPoints > WestSPoints And WestDPoints > WestCPoints) AndAlso WestDPoints >= 80 Then
+                If ProposedTrump <> Suits.Diamonds AndAlso (PointsD > PointsH And PointsD > PointsS And PointsD > PointsC) AndAlso PointsD >= 80 Then
                     UpdateStatus(My.Settings.PartnerName & " made Diamonds Trumps.", 1)
                     LblNorthTrumps.Image = My.Resources.DiamondsBig
                     LblNorthTrumps.Visible = True
@@ -116,7 +116,7 @@ Partial Public Class Table
                     LblSname.Text = My.Settings.PlayersName
                     ModVarsSetUp.Beep()
                     PauseIt()
-                ElseIf ProposedTrump <> Suits.Clubs AndAlso (WestCPoints > WestHPoints And WestCPoints > WestSPoints And WestCPoints > WestDPoints) AndAlso WestCPoints >= 80 Then
+                ElseIf ProposedTrump <> Suits.Clubs AndAlso (PointsC > PointsH And PointsC > PointsS And PointsC > PointsD) AndAlso PointsC >= 80 Then
                     UpdateStatus(My.Settings.PartnerName & " made Clubs Trumps.", 1)
                     LblNorthTrumps.Image = My.Resources.ClubsBig
                     LblNorthTrumps.Visible = True
@@ -129,7 +129,7 @@ Partial Public Class Table
                     Maker(1) = True
                     ModVarsSetUp.Beep()
                     PauseIt()
-                ElseIf ProposedTrump <> Suits.Hearts AndAlso (WestHPoints > WestSPoints And WestHPoints > WestCPoints And WestHPoints > WestDPoints) AndAlso WestHPoints >= 80 Then
+                ElseIf ProposedTrump <> Suits.Hearts AndAlso (PointsH > PointsS And PointsH > PointsC And PointsH > PointsD) AndAlso PointsH >= 80 Then
                     UpdateStatus(My.Settings.PartnerName & " made Hearts Trumps.", 1)
                     LblNorthTrumps.Image = My.Resources.HeartsBig
                     LblNorthTrumps.Visible = True
@@ -142,7 +142,7 @@ Partial Public Class Table
                     LblSname.Text = My.Settings.PlayersName
                     ModVarsSetUp.Beep()
                     PauseIt()
-                ElseIf ProposedTrump <> Suits.Spades AndAlso (WestSPoints > WestHPoints And WestSPoints > WestCPoints And WestSPoints > WestDPoints) AndAlso WestSPoints >= 80 Then
+                ElseIf ProposedTrump <> Suits.Spades AndAlso (PointsS > PointsH And PointsS > PointsC And PointsS > PointsD) AndAlso PointsS >= 80 Then
                     UpdateStatus(My.Settings.PartnerName & " made Spades Trumps.", 1)
                     LblNorthTrumps.Image = My.Resources.SpadesBig
                     LblNorthTrumps.Visible = True
@@ -163,7 +163,7 @@ Partial Public Class Table
                 End If
 
             Case Players.East
-                If ProposedTrump <> Suits.Diamonds AndAlso (WestDPoints > WestHPoints And WestDPoints > WestSPoints And WestDPoints > WestCPoints) AndAlso WestDPoints >= 80 Then
+                If ProposedTrump <> Suits.Diamonds AndAlso (PointsD > PointsH And PointsD > PointsS And PointsD > PointsC) AndAlso PointsD >= 80 Then
                     UpdateStatus(My.Settings.EastName & " made Diamonds Trumps.", 1)
                     LblEastTrumps.Image = My.Resources.DiamondsBig
                     LblEastTrumps.Visible = True
@@ -176,7 +176,7 @@ Partial Public Class Table
                     Maker(2) = True
                     ModVarsSetUp.Beep()
                     PauseIt()
-                ElseIf ProposedTrump <> Suits.Clubs AndAlso (WestCPoints > WestHPoints And WestCPoints > WestSPoints And WestCPoints > WestDPoints) AndAlso WestCPoints >= 80 Then
+                ElseIf ProposedTrump <> Suits.Clubs AndAlso (PointsC > PointsH And PointsC > PointsS And PointsC > PointsD) AndAlso PointsC >= 80 Then
                     UpdateStatus(My.Settings.EastName & " made Clubs Trumps.", 1)
                     LblEastTrumps.Image = My.Resources.ClubsBig
                     LblEastTrumps.Visible = True
@@ -189,7 +189,7 @@ Partial Public Class Table
                     Maker(2) = True
                     ModVarsSetUp.Beep()
                     PauseIt()
-                ElseIf ProposedTrump <> Suits.Hearts AndAlso (WestHPoints > WestSPoints And WestHPoints > WestCPoints And WestHPoints > WestDPoints) AndAlso WestHPoints >= 80 Then
+                ElseIf ProposedTrump <> Suits.Hearts AndAlso (PointsH > PointsS And PointsH > PointsC And PointsH > PointsD) AndAlso PointsH >= 80 Then
                     UpdateStatus(My.Settings.EastName & " made Hearts Trumps.", 1)
                     LblEastTrumps.Image = My.Resources.HeartsBig
                     LblEastTrumps.Visible = True
@@ -202,7 +202,7 @@ Partial Public Class Table
                     Maker(2) = True
                     ModVarsSetUp.Beep()
                     PauseIt()
-                ElseIf ProposedTrump <> Suits.Spades AndAlso (WestSPoints > WestHPoints And WestSPoints > WestCPoints And WestSPoints > WestDPoints) AndAlso WestSPoints >= 80 Then
+                ElseIf ProposedTrump <> Suits.Spades AndAlso (PointsS > PointsH And PointsS > PointsC And PointsS > PointsD) AndAlso PointsS >= 80 Then
                     UpdateStatus(My.Settings.EastName & " made Spades Trumps.", 1)
                     LblEastTrumps.Image = My.Resources.SpadesBig
                     LblEastTrumps.Visible = True
