@@ -101,7 +101,6 @@ Partial Public Class Table
         Dim PointsS As Short = 0
         Dim PointsD As Short = 0
         Dim PointsH As Short = 0
-        Dim TmpCardValue As Short
 
         InitializeCards()
 
@@ -115,29 +114,23 @@ Partial Public Class Table
                     If Cards(Temp).TheSuit = Suits.Diamonds Then
                         If Cards(Temp).Rank = Ranks.Nine Then
                             ' TWELVE POINTS  
-                            TmpCardValue = 12
-                            PointsD = PointsD + TmpCardValue
+                            PointsD = PointsD + 12
                         ElseIf Cards(Temp).Rank = Ranks.Ten Then
                             ' FIFTEEN Points
-                            TmpCardValue = 15
-                            PointsD = PointsD + TmpCardValue
+                            PointsD = PointsD + 15
                         ElseIf Cards(Temp).Rank = Ranks.Queen Then
                             ' TWENTY POINTS
-                            TmpCardValue = 20
-                            PointsD = PointsD + TmpCardValue
+                            PointsD = PointsD + 20
                         ElseIf Cards(Temp).Rank = Ranks.King Then
                             ' TWENTY FIVE POINTS
-                            TmpCardValue = 25
-                            PointsD = PointsD + TmpCardValue
+                            PointsD = PointsD + 25
                         ElseIf Cards(Temp).Rank = Ranks.Ace Then
                             ' THIRTY POINTS
-                            TmpCardValue = 30
-                            PointsD = PointsD + TmpCardValue
+                            PointsD = PointsD + 30
                         ElseIf Cards(Temp).Rank = Ranks.Jack Then
                             ' THIRTY FIVE POINTS
                             ' This card is the right bower
-                            TmpCardValue = 35
-                            PointsD = PointsD + TmpCardValue
+                            PointsD = PointsD + 35
                         End If
                     End If
                 End If
@@ -175,8 +168,7 @@ Partial Public Class Table
                     If Cards(Temp).TheSuit = Suits.Hearts Then
                         If Cards(Temp).Rank = Ranks.Jack Then
                             ' THIRTY ONE POINTS (Left Bower)
-                            TmpCardValue = 31
-                            PointsD = PointsD + TmpCardValue
+                            PointsD = PointsD + 31
                         End If
                     End If
                 End If
@@ -195,29 +187,23 @@ Partial Public Class Table
                     If Cards(Temp).TheSuit = Suits.Hearts Then
                         If Cards(Temp).Rank = Ranks.Nine Then
                             ' TWELVE POINTS  
-                            TmpCardValue = 12
-                            PointsH = PointsH + TmpCardValue
+                            PointsH = PointsH + 12
                         ElseIf Cards(Temp).Rank = Ranks.Ten Then
                             ' FIFTEEN Points
-                            TmpCardValue = 15
-                            PointsH = PointsH + TmpCardValue
+                            PointsH = PointsH + 15
                         ElseIf Cards(Temp).Rank = Ranks.Queen Then
                             ' TWENTY POINTS
-                            TmpCardValue = 20
-                            PointsH = PointsH + TmpCardValue
+                            PointsH = PointsH + 20
                         ElseIf Cards(Temp).Rank = Ranks.King Then
                             ' TWENTY FIVE POINTS
-                            TmpCardValue = 25
-                            PointsH = PointsH + TmpCardValue
+                            PointsH = PointsH + 25
                         ElseIf Cards(Temp).Rank = Ranks.Ace Then
                             ' THIRTY POINTS
-                            TmpCardValue = 30
-                            PointsH = PointsH + TmpCardValue
+                            PointsH = PointsH + 30
                         ElseIf Cards(Temp).Rank = Ranks.Jack Then
                             ' THIRTY FIVE POINTS
                             ' This card is the right bower
-                            TmpCardValue = 35
-                            PointsH = PointsH + TmpCardValue
+                            PointsH = PointsH + 35
                         End If
                     End If
                 End If
@@ -251,8 +237,7 @@ Partial Public Class Table
                     If Cards(Temp).TheSuit = Suits.Diamonds Then
                         If Cards(Temp).Rank = Ranks.Jack Then
                             ' THIRTY ONE POINTS (Left Bower)
-                            TmpCardValue = 31
-                            PointsH = PointsH + TmpCardValue
+                            PointsH = PointsH + 31
                         End If
                     End If
                 End If
@@ -269,29 +254,23 @@ Partial Public Class Table
                     If Cards(Temp).TheSuit = Suits.Clubs Then
                         If Cards(Temp).Rank = Ranks.Nine Then
                             ' TWELVE POINTS  
-                            TmpCardValue = 12
-                            PointsC = PointsC + TmpCardValue
+                            PointsC = PointsC + 12
                         ElseIf Cards(Temp).Rank = Ranks.Ten Then
                             ' FIFTEEN Points
-                            TmpCardValue = 15
-                            PointsC = PointsC + TmpCardValue
+                            PointsC = PointsC + 15
                         ElseIf Cards(Temp).Rank = Ranks.Queen Then
                             ' TWENTY POINTS
-                            TmpCardValue = 20
-                            PointsC = PointsC + TmpCardValue
+                            PointsC = PointsC + 20
                         ElseIf Cards(Temp).Rank = Ranks.King Then
                             ' TWENTY FIVE POINTS
-                            TmpCardValue = 25
-                            PointsC = PointsC + TmpCardValue
+                            PointsC = PointsC + 25
                         ElseIf Cards(Temp).Rank = Ranks.Ace Then
                             ' THIRTY POINTS
-                            TmpCardValue = 30
-                            PointsC = PointsC + TmpCardValue
+                            PointsC = PointsC + 30
                         ElseIf Cards(Temp).Rank = Ranks.Jack Then
                             ' THIRTY FIVE POINTS
                             ' This card is the right bower
-                            TmpCardValue = 35
-                            PointsC = PointsC + TmpCardValue
+                            PointsC = PointsC + 35
                         End If
                     End If
                 End If
@@ -325,8 +304,7 @@ Partial Public Class Table
                     If Cards(Temp).TheSuit = Suits.Spades Then
                         If Cards(Temp).Rank = Ranks.Jack Then
                             ' THIRTY ONE POINTS (Left Bower)
-                            TmpCardValue = 31
-                            PointsC = PointsC + TmpCardValue
+                            PointsC = PointsC + 31
                         End If
                     End If
                 End If
@@ -342,29 +320,23 @@ Partial Public Class Table
                     If Cards(Temp).TheSuit = Suits.Spades Then
                         If Cards(Temp).Rank = Ranks.Nine Then
                             ' TWELVE POINTS  
-                            TmpCardValue = 12
-                            PointsS = PointsS + TmpCardValue
+                            PointsS = PointsS + 12
                         ElseIf Cards(Temp).Rank = Ranks.Ten Then
                             ' FIFTEEN Points
-                            TmpCardValue = 15
-                            PointsS = PointsS + TmpCardValue
+                            PointsS = PointsS + 15
                         ElseIf Cards(Temp).Rank = Ranks.Queen Then
                             ' TWENTY POINTS
-                            TmpCardValue = 20
-                            PointsS = PointsS + TmpCardValue
+                            PointsS = PointsS + 20
                         ElseIf Cards(Temp).Rank = Ranks.King Then
                             ' TWENTY FIVE POINTS
-                            TmpCardValue = 25
-                            PointsS = PointsS + TmpCardValue
+                            PointsS = PointsS + 25
                         ElseIf Cards(Temp).Rank = Ranks.Ace Then
                             ' THIRTY POINTS
-                            TmpCardValue = 30
-                            PointsS = PointsS + TmpCardValue
+                            PointsS = PointsS + 30
                         ElseIf Cards(Temp).Rank = Ranks.Jack Then
                             ' THIRTY FIVE POINTS
                             ' This card is the right bower
-                            TmpCardValue = 35
-                            PointsS = PointsS + TmpCardValue
+                            PointsS = PointsS + 35
                         End If
                     End If
                 End If
@@ -398,8 +370,7 @@ Partial Public Class Table
                     If Cards(Temp).TheSuit = Suits.Clubs Then
                         If Cards(Temp).Rank = Ranks.Jack Then
                             ' THIRTY ONE POINTS (Left Bower)
-                            TmpCardValue = 31
-                            PointsS = PointsS + TmpCardValue
+                            PointsS = PointsS + 31
                         End If
                     End If
                 End If

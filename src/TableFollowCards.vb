@@ -1,13 +1,11 @@
 Option Strict On
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
 Partial Public Class Table
     Inherits System.Windows.Forms.Form
 #Region "Private Methods"
     Private Sub PlaySecondCard(ByVal Who As Players) '  this find second card to play if
         ' called play lowest trump if a trump else play lowest card
         Dim a As Integer
-        Dim b As Integer
         InitializeCards()
         If PlayerHasStartSuit(Who) = True Then
             ' A led right bower cannot be beaten, so the second player gives up its lowest card of
@@ -73,7 +71,7 @@ Partial Public Class Table
         Next
         ' This is reached only when the hand holds none of the 24 cards. Nothing is played and
         ' SecondCard keeps the value the last search returned.
-        b = MsgBox(" if you are here then second player with trumps could not find a card to play")
+        MsgBox(" if you are here then second player with trumps could not find a card to play")
     End Sub
     Private Function GetCardBeatPrevious(ByVal WhichBot As Players, ByVal WhichCard As Short, ByVal WhichSuit As Suits) As Short ' used in play third card
         Dim a As Short
@@ -85,7 +83,7 @@ Partial Public Class Table
             If CType(Cards(a).Position, Players) = WhichBot _
             AndAlso Cards(a).TheSuit = WhichSuit _
             AndAlso (Cards(a).Value <> CardValues.LeftBower And Cards(a).Value <> CardValues.RightBower) _
-            AndAlso Cards(a).Value > CType(Cards(WhichCard).Value, CardValues) Then
+            AndAlso Cards(a).Value > Cards(WhichCard).Value Then
                 GetCardBeatPrevious = a
                 Exit Function
             End If
@@ -94,7 +92,7 @@ Partial Public Class Table
         ' WhichSuit in the hand beats WhichCard.
         For a = 24 To 1 Step -1
             If CType(Cards(a).Position, Players) = WhichBot _
-            AndAlso Cards(a).TheSuit = WhichSuit AndAlso Cards(a).Value > CType(Cards(WhichCard).Value, CardValues) Then
+            AndAlso Cards(a).TheSuit = WhichSuit AndAlso Cards(a).Value > Cards(WhichCard).Value Then
                 GetCardBeatPrevious = a
                 Exit Function
             End If
@@ -368,8 +366,7 @@ Partial Public Class Table
                 Exit Sub
             End If
         End If
-        Dim a As Integer
-        a = MsgBox(" if you are here then fourth player north could not find a card to play")
+        MsgBox(" if you are here then fourth player north could not find a card to play")
     End Sub
     ''' <summary>
     ''' East plays last after South, West and North, with West as partner. While West is winning,
@@ -437,8 +434,7 @@ Partial Public Class Table
                 Exit Sub
             End If
         End If
-        Dim a As Integer
-        a = MsgBox(" if you are here then fourth player east could not find a card to play")
+        MsgBox(" if you are here then fourth player east could not find a card to play")
     End Sub
     ''' <summary>
     ''' West plays last after North, East and South, with East as partner. While East is winning,
@@ -509,8 +505,7 @@ Partial Public Class Table
                 Exit Sub
             End If
         End If
-        Dim a As Integer
-        a = MsgBox(" if you are here then fourth player West could not find a card to play")
+        MsgBox(" if you are here then fourth player West could not find a card to play")
     End Sub
 
 #End Region

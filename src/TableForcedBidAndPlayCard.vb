@@ -12,12 +12,12 @@ Partial Public Class Table
 		Dim HeartsSuitValue As Short = 0
 		Dim SpadesSuitValue As Short = 0
 
-		' The Players value is cast to CardWhere, so this relies on the two enums sharing numbers
+		' The Players value is passed as a CardWhere, so this relies on the two enums sharing numbers
 		' for each seat.
-		DiamondsSuitValue = GetPointsTrumps(CType(Who, CardWhere), Suits.Diamonds)
-		ClubsSuitValue = GetPointsTrumps(CType(Who, CardWhere), Suits.Clubs)
-		HeartsSuitValue = GetPointsTrumps(CType(Who, CardWhere), Suits.Hearts)
-		SpadesSuitValue = GetPointsTrumps(CType(Who, CardWhere), Suits.Spades)
+		DiamondsSuitValue = GetPointsTrumps(Who, Suits.Diamonds)
+		ClubsSuitValue = GetPointsTrumps(Who, Suits.Clubs)
+		HeartsSuitValue = GetPointsTrumps(Who, Suits.Hearts)
+		SpadesSuitValue = GetPointsTrumps(Who, Suits.Spades)
 
 		' Dealer's forced choice, first pass: take the first suit other than ProposedTrump, in the
 		' order Diamonds, Clubs, Hearts, Spades, whose points are at least those of all four
@@ -26,7 +26,7 @@ Partial Public Class Table
 		If ProposedTrump <> Suits.Diamonds Then
 			If DiamondsSuitValue >= HeartsSuitValue And DiamondsSuitValue >= SpadesSuitValue And DiamondsSuitValue >= ClubsSuitValue Then
 				If Who = Players.West Then
-					UpdateStatus(My.MySettings.Default.WestName & " has made forced bid as dealer of Diamonds.", 1)
+					UpdateStatus(My.Settings.WestName & " has made forced bid as dealer of Diamonds.", 1)
 					LblWestTrumps.Image = My.Resources.DiamondsBig
 					LblWestTrumps.Visible = True
 					Trumps = Suits.Diamonds
@@ -37,7 +37,7 @@ Partial Public Class Table
 					Maker(2) = True
 					Exit Sub
 				ElseIf Who = Players.East Then
-					UpdateStatus(My.MySettings.Default.EastName & " has made forced bid as dealer of Diamonds.", 1)
+					UpdateStatus(My.Settings.EastName & " has made forced bid as dealer of Diamonds.", 1)
 					LblEastTrumps.Image = My.Resources.DiamondsBig
 					LblEastTrumps.Visible = True
 					Trumps = Suits.Diamonds
@@ -46,7 +46,7 @@ Partial Public Class Table
 					Maker(2) = True
 					Exit Sub
 				ElseIf Who = Players.North Then
-					UpdateStatus(My.MySettings.Default.PartnerName & " has made forced bid as dealer of Diamonds.", 1)
+					UpdateStatus(My.Settings.PartnerName & " has made forced bid as dealer of Diamonds.", 1)
 					LblNorthTrumps.Image = My.Resources.DiamondsBig
 					LblNorthTrumps.Visible = True
 					Trumps = Suits.Diamonds
@@ -60,7 +60,7 @@ Partial Public Class Table
 		If ProposedTrump <> Suits.Clubs Then
 			If ClubsSuitValue >= HeartsSuitValue And ClubsSuitValue >= SpadesSuitValue And ClubsSuitValue >= DiamondsSuitValue Then
 				If Who = Players.West Then
-					UpdateStatus(My.MySettings.Default.WestName & " has made forced bid as dealer of Clubs.", 1)
+					UpdateStatus(My.Settings.WestName & " has made forced bid as dealer of Clubs.", 1)
 					LblWestTrumps.Image = My.Resources.ClubsBig
 					LblWestTrumps.Visible = True
 					Trumps = Suits.Clubs
@@ -69,7 +69,7 @@ Partial Public Class Table
 					Maker(2) = True
 					Exit Sub
 				ElseIf Who = Players.East Then
-					UpdateStatus(My.MySettings.Default.EastName & " has made forced bid as dealer of Clubs.", 1)
+					UpdateStatus(My.Settings.EastName & " has made forced bid as dealer of Clubs.", 1)
 					LblEastTrumps.Image = My.Resources.ClubsBig
 					LblEastTrumps.Visible = True
 					Trumps = Suits.Clubs
@@ -78,7 +78,7 @@ Partial Public Class Table
 					Maker(2) = True
 					Exit Sub
 				ElseIf Who = Players.North Then
-					UpdateStatus(My.MySettings.Default.PartnerName & " has made forced bid as dealer of Clubs.", 1)
+					UpdateStatus(My.Settings.PartnerName & " has made forced bid as dealer of Clubs.", 1)
 					LblNorthTrumps.Image = My.Resources.ClubsBig
 					LblNorthTrumps.Visible = True
 					Trumps = Suits.Clubs
@@ -92,7 +92,7 @@ Partial Public Class Table
 		If ProposedTrump <> Suits.Hearts Then
 			If HeartsSuitValue >= ClubsSuitValue And HeartsSuitValue >= SpadesSuitValue And HeartsSuitValue >= DiamondsSuitValue Then
 				If Who = Players.West Then
-					UpdateStatus(My.MySettings.Default.WestName & " has made forced bid as dealer of Hearts.", 1)
+					UpdateStatus(My.Settings.WestName & " has made forced bid as dealer of Hearts.", 1)
 					LblWestTrumps.Image = My.Resources.HeartsBig
 					LblWestTrumps.Visible = True
 					Trumps = Suits.Hearts
@@ -101,7 +101,7 @@ Partial Public Class Table
 					Maker(2) = True
 					Exit Sub
 				ElseIf Who = Players.East Then
-					UpdateStatus(My.MySettings.Default.EastName & " has made forced bid as dealer of Hearts.", 1)
+					UpdateStatus(My.Settings.EastName & " has made forced bid as dealer of Hearts.", 1)
 					LblEastTrumps.Image = My.Resources.HeartsBig
 					LblEastTrumps.Visible = True
 					Trumps = Suits.Hearts
@@ -110,7 +110,7 @@ Partial Public Class Table
 					Maker(2) = True
 					Exit Sub
 				ElseIf Who = Players.North Then
-					UpdateStatus(My.MySettings.Default.PartnerName & " has made forced bid as dealer of Hearts.", 1)
+					UpdateStatus(My.Settings.PartnerName & " has made forced bid as dealer of Hearts.", 1)
 					LblNorthTrumps.Image = My.Resources.HeartsBig
 					LblNorthTrumps.Visible = True
 					Trumps = Suits.Hearts
@@ -124,7 +124,7 @@ Partial Public Class Table
 		If ProposedTrump <> Suits.Spades Then
 			If SpadesSuitValue >= ClubsSuitValue And SpadesSuitValue >= HeartsSuitValue And SpadesSuitValue >= DiamondsSuitValue Then
 				If Who = Players.West Then
-					UpdateStatus(My.MySettings.Default.WestName & " has made forced bid as dealer of Spades.", 1)
+					UpdateStatus(My.Settings.WestName & " has made forced bid as dealer of Spades.", 1)
 					LblWestTrumps.Image = My.Resources.SpadesBig
 					LblWestTrumps.Visible = True
 					Trumps = Suits.Spades
@@ -133,7 +133,7 @@ Partial Public Class Table
 					Maker(2) = True
 					Exit Sub
 				ElseIf Who = Players.East Then
-					UpdateStatus(My.MySettings.Default.EastName & " has made forced bid as dealer of Spades.", 1)
+					UpdateStatus(My.Settings.EastName & " has made forced bid as dealer of Spades.", 1)
 					LblEastTrumps.Image = My.Resources.SpadesBig
 					LblEastTrumps.Visible = True
 					Trumps = Suits.Spades
@@ -142,7 +142,7 @@ Partial Public Class Table
 					Maker(2) = True
 					Exit Sub
 				ElseIf Who = Players.North Then
-					UpdateStatus(My.MySettings.Default.PartnerName & " has made forced bid as dealer of Spades.", 1)
+					UpdateStatus(My.Settings.PartnerName & " has made forced bid as dealer of Spades.", 1)
 					LblNorthTrumps.Image = My.Resources.SpadesBig
 					LblNorthTrumps.Visible = True
 					Trumps = Suits.Spades
@@ -160,7 +160,7 @@ Partial Public Class Table
 		' ProposedTrump and Maker are left unchanged.
 		If Who = Players.West Then
 			If Suits.Diamonds <> ProposedTrump And DiamondsSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.WestName & " has made forced bid as dealer of Diamonds.", 1)
+				UpdateStatus(My.Settings.WestName & " has made forced bid as dealer of Diamonds.", 1)
 				LblWestTrumps.Image = My.Resources.DiamondsBig
 				LblWestTrumps.Visible = True
 				Trumps = Suits.Diamonds
@@ -168,7 +168,7 @@ Partial Public Class Table
 				Beep()
 				Maker(2) = True
 			ElseIf Suits.Spades <> ProposedTrump And SpadesSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.WestName & " has made forced bid as dealer of Spades.", 1)
+				UpdateStatus(My.Settings.WestName & " has made forced bid as dealer of Spades.", 1)
 				LblWestTrumps.Image = My.Resources.SpadesBig
 				LblWestTrumps.Visible = True
 				Trumps = Suits.Spades
@@ -176,7 +176,7 @@ Partial Public Class Table
 				Beep()
 				Maker(2) = True
 			ElseIf Suits.Clubs <> ProposedTrump And ClubsSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.WestName & " has made forced bid as dealer of Clubs.", 1)
+				UpdateStatus(My.Settings.WestName & " has made forced bid as dealer of Clubs.", 1)
 				LblWestTrumps.Image = My.Resources.ClubsBig
 				LblWestTrumps.Visible = True
 				Trumps = Suits.Clubs
@@ -184,7 +184,7 @@ Partial Public Class Table
 				Beep()
 				Maker(2) = True
 			ElseIf Suits.Hearts <> ProposedTrump And HeartsSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.WestName & " has made forced bid as dealer of Hearts.", 1)
+				UpdateStatus(My.Settings.WestName & " has made forced bid as dealer of Hearts.", 1)
 				LblWestTrumps.Image = My.Resources.HeartsBig
 				LblWestTrumps.Visible = True
 				Trumps = Suits.Hearts
@@ -194,7 +194,7 @@ Partial Public Class Table
 			End If
 		ElseIf Who = Players.North Then
 			If Suits.Diamonds <> ProposedTrump And DiamondsSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.PartnerName & " has made forced bid as dealer of Diamonds.", 1)
+				UpdateStatus(My.Settings.PartnerName & " has made forced bid as dealer of Diamonds.", 1)
 				LblNorthTrumps.Image = My.Resources.DiamondsBig
 				LblNorthTrumps.Visible = True
 				Trumps = Suits.Diamonds
@@ -202,7 +202,7 @@ Partial Public Class Table
 				Beep()
 				Maker(1) = True
 			ElseIf Suits.Spades <> ProposedTrump And SpadesSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.PartnerName & " has made forced bid as dealer of Spades.", 1)
+				UpdateStatus(My.Settings.PartnerName & " has made forced bid as dealer of Spades.", 1)
 				LblNorthTrumps.Image = My.Resources.SpadesBig
 				LblNorthTrumps.Visible = True
 				Trumps = Suits.Spades
@@ -210,7 +210,7 @@ Partial Public Class Table
 				Beep()
 				Maker(1) = True
 			ElseIf Suits.Clubs <> ProposedTrump And ClubsSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.PartnerName & " has made forced bid as dealer of Clubs.", 1)
+				UpdateStatus(My.Settings.PartnerName & " has made forced bid as dealer of Clubs.", 1)
 				LblNorthTrumps.Image = My.Resources.ClubsBig
 				LblNorthTrumps.Visible = True
 				Trumps = Suits.Clubs
@@ -218,7 +218,7 @@ Partial Public Class Table
 				Beep()
 				Maker(1) = True
 			ElseIf Suits.Hearts <> ProposedTrump And HeartsSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.PartnerName & " has made forced bid as dealer of Hearts.", 1)
+				UpdateStatus(My.Settings.PartnerName & " has made forced bid as dealer of Hearts.", 1)
 				LblNorthTrumps.Image = My.Resources.HeartsBig
 				LblNorthTrumps.Visible = True
 				Trumps = Suits.Hearts
@@ -228,7 +228,7 @@ Partial Public Class Table
 			End If
 		ElseIf Who = Players.East Then
 			If Suits.Diamonds <> ProposedTrump And DiamondsSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.EastName & " has made forced bid as dealer of Diamonds.", 1)
+				UpdateStatus(My.Settings.EastName & " has made forced bid as dealer of Diamonds.", 1)
 				LblEastTrumps.Image = My.Resources.DiamondsBig
 				LblEastTrumps.Visible = True
 				Trumps = Suits.Diamonds
@@ -236,7 +236,7 @@ Partial Public Class Table
 				Beep()
 				Maker(2) = True
 			ElseIf Suits.Spades <> ProposedTrump And SpadesSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.EastName & " has made forced bid as dealer of Spades.", 1)
+				UpdateStatus(My.Settings.EastName & " has made forced bid as dealer of Spades.", 1)
 				LblEastTrumps.Image = My.Resources.SpadesBig
 				LblEastTrumps.Visible = True
 				Trumps = Suits.Spades
@@ -244,7 +244,7 @@ Partial Public Class Table
 				Beep()
 				Maker(2) = True
 			ElseIf Suits.Clubs <> ProposedTrump And ClubsSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.EastName & " has made forced bid as dealer of Clubs.", 1)
+				UpdateStatus(My.Settings.EastName & " has made forced bid as dealer of Clubs.", 1)
 				LblEastTrumps.Image = My.Resources.ClubsBig
 				LblEastTrumps.Visible = True
 				Trumps = Suits.Clubs
@@ -252,7 +252,7 @@ Partial Public Class Table
 				Beep()
 				Maker(2) = True
 			ElseIf Suits.Hearts <> ProposedTrump And HeartsSuitValue > 0 Then
-				UpdateStatus(My.MySettings.Default.EastName & " has made forced bid as dealer of Hearts.", 1)
+				UpdateStatus(My.Settings.EastName & " has made forced bid as dealer of Hearts.", 1)
 				LblEastTrumps.Image = My.Resources.HeartsBig
 				LblEastTrumps.Visible = True
 				Trumps = Suits.Hearts
@@ -267,30 +267,30 @@ Partial Public Class Table
 
 		' DelayMS is raised only for this notice. It is reset to the plain Speed setting on exit,
 		' not to whatever value it held on entry.
-		DelayMS = My.MySettings.Default.Speed + 100
+		DelayMS = My.Settings.Speed + 100
 
 		If WhichPlayer = Players.South Then
-			UpdateStatus(My.MySettings.Default.PlayersName & " played " & Cards(WhichCard).DisplayName, 1)
+			UpdateStatus(My.Settings.PlayersName & " played " & Cards(WhichCard).DisplayName, 1)
 			PauseIt()
 		ElseIf WhichPlayer = Players.West Then
-			UpdateStatus(My.MySettings.Default.WestName & " played " & Cards(WhichCard).DisplayName, 1)
+			UpdateStatus(My.Settings.WestName & " played " & Cards(WhichCard).DisplayName, 1)
 			PauseIt()
 		ElseIf WhichPlayer = Players.North Then
-			UpdateStatus(My.MySettings.Default.PartnerName & " played " & Cards(WhichCard).DisplayName, 1)
+			UpdateStatus(My.Settings.PartnerName & " played " & Cards(WhichCard).DisplayName, 1)
 			PauseIt()
 		ElseIf WhichPlayer = Players.East Then
-			UpdateStatus(My.MySettings.Default.EastName & " played " & Cards(WhichCard).DisplayName, 1)
+			UpdateStatus(My.Settings.EastName & " played " & Cards(WhichCard).DisplayName, 1)
 			PauseIt()
 		End If
 
-		DelayMS = My.MySettings.Default.Speed
+		DelayMS = My.Settings.Speed
 
 	End Sub
 
 	Private Sub MoveCardPlayed(ByVal WhichBot As Players, ByVal WhichCard As Short)
 
 		' Same pattern as HasPlayedNotice: raised for the animation, then reset to Speed.
-		DelayMS = My.MySettings.Default.Speed + 50
+		DelayMS = My.Settings.Speed + 50
 
 		Select Case WhichBot
 			Case Players.West
@@ -353,7 +353,7 @@ Partial Public Class Table
 				SortHand(Players.South)
 		End Select
 
-		DelayMS = My.MySettings.Default.Speed
+		DelayMS = My.Settings.Speed
 
 	End Sub
 

@@ -46,8 +46,6 @@ Partial Public Class Table
 
     Private Function CheckKingsGone(ByVal WhichSuit As Suits) As Boolean
 
-        Dim HowManyKingsGone As Byte = 0
-
         For X = 1 To 24
             If Cards(X).TheSuit = WhichSuit Then
                 If Cards(X).Rank = Ranks.King Then
@@ -81,7 +79,7 @@ Partial Public Class Table
                 End If
             End If
         Next X
-        Return False
+        Return 0
 
     End Function
 
@@ -120,7 +118,7 @@ Partial Public Class Table
                 End If
             End If
         Next X
-        Return False
+        Return 0
 
     End Function
 
@@ -598,7 +596,7 @@ Partial Public Class Table
         Next
 
         'try to play a left bower
-        StartCard = CInt(CheckCanPlayLeftBower(Who))
+        StartCard = CheckCanPlayLeftBower(Who)
         If StartCard > 0 Then
             StartSuit = Cards(StartCard).TheSuit
             PlayTheCard(Who, StartCard, 1)
