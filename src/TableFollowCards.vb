@@ -210,8 +210,7 @@ Partial Public Class Table
                     Exit Sub
                 End If
             End If
-            ' Only South is checked. If East is winning, West already threw its lowest card at
-            ' 177.
+            ' Only South is checked. If East is winning, West already threw its lowest card above.
             If PlayerHighestCardPlayed = Players.South And StartSuit <> Trumps Then
                 ThirdCard = GetCardBeatPrevious(Players.West, CType(SecondCard, Short), Trumps)
                 If ThirdCard > 0 Then
@@ -311,7 +310,8 @@ Partial Public Class Table
                     Exit Sub
                 End If
             End If
-            ' West played third, so its card is at ThirdCard. East led, so 281 targets StartCard.
+            ' West played third, so its card is at ThirdCard. East led, so the East check below
+            ' targets StartCard.
             If PlayerHighestCardPlayed = Players.West Then  ' looking to beat third card
                 FourthCard = GetCardBeatPrevious(Players.North, CType(ThirdCard, Short), StartSuit)
                 If FourthCard > 0 Then
@@ -383,8 +383,8 @@ Partial Public Class Table
                     Exit Sub
                 End If
             End If
-            ' South led, so its card is at StartCard. North played third, so 343 targets
-            ' ThirdCard.
+            ' South led, so its card is at StartCard. North played third, so the North check
+            ' below targets ThirdCard.
             If PlayerHighestCardPlayed = Players.South Then ' looking to beat start card
                 FourthCard = GetCardBeatPrevious(Players.East, CType(StartCard, Short), StartSuit)
                 If FourthCard > 0 Then
@@ -451,8 +451,8 @@ Partial Public Class Table
                     Exit Sub
                 End If
             End If
-            ' South played third, so its card is at ThirdCard. North led, so 405 targets
-            ' StartCard.
+            ' South played third, so its card is at ThirdCard. North led, so the North check below
+            ' targets StartCard.
             If PlayerHighestCardPlayed = Players.South Then ' looking to beat third card
                 FourthCard = GetCardBeatPrevious(Players.West, CType(ThirdCard, Short), StartSuit)
                 If FourthCard > 0 Then
