@@ -62,7 +62,7 @@ Partial Public Class Table
         ' Last resort is the first card in deck order still in this hand, so a card is always
         ' played while the hand holds any of the 24.
         For a = 1 To 24
-            If Cards(a).Position = CType(Who, CardWhere) Then
+            If Cards(a).Position = Who Then
                 SecondCard = a
                 SecondSuit = Cards(a).TheSuit
                 PlayTheCard(Who, CType(SecondCard, Short), 2)
@@ -80,7 +80,7 @@ Partial Public Class Table
             ' The first pass skips both bowers, so a plain card of WhichSuit that beats WhichCard
             ' is spent before a bower. Cards are scanned from index 24 down, and the first match
             ' found is returned.
-            If CType(Cards(a).Position, Players) = WhichBot _
+            If Cards(a).Position = WhichBot _
             AndAlso Cards(a).TheSuit = WhichSuit _
             AndAlso (Cards(a).Value <> CardValues.LeftBower And Cards(a).Value <> CardValues.RightBower) _
             AndAlso Cards(a).Value > Cards(WhichCard).Value Then
@@ -91,7 +91,7 @@ Partial Public Class Table
         ' The same test with bowers allowed. It is reached only when no non-bower card of
         ' WhichSuit in the hand beats WhichCard.
         For a = 24 To 1 Step -1
-            If CType(Cards(a).Position, Players) = WhichBot _
+            If Cards(a).Position = WhichBot _
             AndAlso Cards(a).TheSuit = WhichSuit AndAlso Cards(a).Value > Cards(WhichCard).Value Then
                 GetCardBeatPrevious = a
                 Exit Function
